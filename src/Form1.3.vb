@@ -455,6 +455,15 @@ Fehler1:
         LbOpen.Visible = True
     End Sub
 
+    Private Sub LbOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LbOpen.Click
+        EditMode = True
+        ' The window grows to 636 x 424 base units, the size LbAdjust_Click restores.
+        Me.Width = 636 * DpiF * Scl
+        Me.Height = 424 * DpiF * Scl
+        LbOpen.Visible = False
+        UpdateVoice(True)
+    End Sub
+
 #End Region
 
 #Region "OptionsChanged"

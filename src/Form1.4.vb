@@ -14,8 +14,8 @@ Partial Public Class Form1
     ''' <summary>
     ''' Checks and stores the six aliases of the selected call. Returns 0 when nothing changed, 1
     ''' when the user declines or a phrase is already a module, 2 after a save, 3 when the database
-    ''' update fails, 4 on cancel or a phrase under 3 characters, and 5 on a duplicate. Callers stay
-    ''' on the current call only for values above 3.
+    ''' update fails, 4 on cancel or a phrase under 3 characters, and 5 on a duplicate or a phrase
+    ''' heard as several commands. Callers stay on the current call only for values above 3.
     ''' </summary>
     Private Function SaveCommand(ByVal Confirm As Boolean) As Integer
         If Not CmdChanged Then PnlCommands.BackColor = ColBack : Return 0
@@ -52,6 +52,7 @@ Partial Public Class Form1
                 Messenger.ShowMsg(MsgTxt, MessageBoxButtons.OK)
                 Return 4
             End If
+            If AliasTest(Trg) = 1 Then Return 5
             For n = 0 To 6
                 If s <> n And PatterTxt(n).ToLower = Trg.ToLower Then
                     MsgTxt = "'" + Trg + "' already exists in this command"
@@ -77,7 +78,7 @@ Partial Public Class Form1
         For o = 1 To 6
             Trg = PatterTxt(o)
             For p = 0 To DsModules.Tables("Patter").Rows.Count - 1
-                If DsModules.Tables("Patter").Rows(p).Item(1).ToString.ToLower = Trg.ToLower Then
+                If DsModules.Tables("Patter").Rows(p).Item(1).ToString.Substring(21).ToLower = Trg.ToLower Then
                     MsgTxt = "This phrase already exists as a module."
                     Messenger.ShowMsg(MsgTxt, MessageBoxButtons.OK)
                     Return 1

@@ -74,7 +74,7 @@ Partial Public Class Form1
             End If
         Next
         For i = 0 To DsModules.Tables("Patter").Rows.Count - 1
-            If DsModules.Tables("Patter").Rows(i).Item(1).ToString.ToLower = cTxt.ToLower Then
+            If DsModules.Tables("Patter").Rows(i).Item(1).ToString.Substring(21).ToLower = cTxt.ToLower Then
                 MsgTxt = "This phrase already exists as a module."
                 Messenger.ShowMsg(MsgTxt, MessageBoxButtons.OK)
                 Return 1

@@ -165,7 +165,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Declare Function FindWindow _
               Lib "user32" Alias "FindWindowA" _
-              (ByVal lpClassName As String, _
+              (<MarshalAs(UnmanagedType.LPStr)> ByVal lpClassName As String, _
                ByVal lpWindowName As String) As IntPtr
     ''' <summary>
     ''' PostMessage queues the message and returns at once without waiting for the receiver. A

@@ -141,7 +141,7 @@ Module Module3
 
         On Error Resume Next
 
-        ' While paused the engine keeps recognising; only code 1402 in the co tag resumes
+        ' While paused the engine keeps recognising; only code 1402 under the ca1 key resumes
         ' listening, and only when ListenBlock is False.
         If Pause = False Then
             My.Computer.Audio.Stop()
@@ -166,7 +166,7 @@ Module Module3
             GetSemanticValue("af1", e5)
         ElseIf Pause = SndValue Then
             'see if listen
-            If CInt(Val(e5.Result.Semantics("co").Value.ToString)) = 1402 Then
+            If CInt(Val(e5.Result.Semantics("ca1").Value.ToString)) = 1402 Then
                 If ListenBlock = False Then
                     My.Computer.Audio.Stop()
                     Play(10000, 75)
