@@ -12,8 +12,9 @@ Public MustInherit Class Harness
     Implements IDisposable
 
     Private Shared UiContext As SynchronizationContext
-    Protected ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "voice2-" & Guid.NewGuid().ToString("N"))
+    Private Shared Timers As New List(Of System.Windows.Forms.Timer)
     Protected Shared Shown As New List(Of String)
+    Protected ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "voice2-" & Guid.NewGuid().ToString("N"))
 
     Protected Shared ReadOnly Property Form1 As Form1
         Get
@@ -21,15 +22,21 @@ Public MustInherit Class Harness
         End Get
     End Property
 
-    Protected Shared ReadOnly Property Messenger As Messenger
+    Protected Shared ReadOnly Property Form2 As Form2
         Get
-            Return Global.CallaramaVoice.My.MyProject.Forms.Messenger
+            Return Global.CallaramaVoice.My.MyProject.Forms.Form2
         End Get
     End Property
 
     Protected Shared ReadOnly Property Form3 As Form3
         Get
             Return Global.CallaramaVoice.My.MyProject.Forms.Form3
+        End Get
+    End Property
+
+    Protected Shared ReadOnly Property Messenger As Messenger
+        Get
+            Return Global.CallaramaVoice.My.MyProject.Forms.Messenger
         End Get
     End Property
 
@@ -61,7 +68,11 @@ Public MustInherit Class Harness
         If start Then Ui(Sub() Startup())
     End Sub
 
-    Protected Sub Startup()
+    ''' <summary>
+    ''' Starts Form1 as the program does; the opening message is closed with OK, or with its link
+    ''' (Retry) when retry is set.
+    ''' </summary>
+    Protected Sub Startup(Optional ByVal retry As Boolean = False)
         StrBasePath = Folder
         Scl = 1
         IsBlocked = True
@@ -69,12 +80,20 @@ Public MustInherit Class Harness
         ListenBlock = False
         c = Nothing
         Shown.Clear()
-        Answer(1320)
+        If retry Then
+            Answer(New Action(Sub() Click(Messenger.Label2)))
+        Else
+            Answer(1320)
+        End If
         Form1.Show()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Ui(Sub()
+               For Each T In Timers
+                   T.Stop()
+               Next
+               IsBlocked = True
                For Each F In New Form() {Messenger, Form3, Form1}
                    If F.Visible Then F.Close()
                Next
@@ -102,19 +121,33 @@ Public MustInherit Class Harness
         If Thrown IsNot Nothing Then Throw New Exception(Thrown.Message, Thrown)
     End Sub
 
+    ''' <summary>Lets the forms' thread run for a while, its timers included.</summary>
+    Protected Shared Sub Wait(ByVal milliseconds As Integer)
+        Thread.Sleep(milliseconds)
+    End Sub
+
     ''' <summary>
-    ''' Answers the next Messenger dialogs, in order, as the voice does (1320 OK, 1321 Cancel,
-    ''' 1322 Yes, 1323 No); each text shown is kept in Shown.
+    ''' Answers the next Messenger dialogs, in order: a number as the voice buttons do (1320 OK,
+    ''' 1321 Cancel, 1322 Yes, 1323 No), words by saying them, an action by running it. Each text
+    ''' shown is kept in Shown.
     ''' </summary>
-    Protected Shared Sub Answer(ByVal ParamArray ids() As Integer)
-        Dim Left As New Queue(Of Integer)(ids)
+    Protected Shared Sub Answer(ByVal ParamArray replies() As Object)
+        Dim Left As New Queue(Of Object)(replies)
         Dim T As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler T.Tick, Sub()
                                If Not Messenger.Visible Then Exit Sub
                                Shown.Add(Messenger.LbMsg.Text)
-                               Messenger.WindowCommand(Left.Dequeue())
+                               Dim Reply As Object = Left.Dequeue()
                                If Left.Count = 0 Then T.Stop()
+                               If TypeOf Reply Is String Then
+                                   Say(CStr(Reply))
+                               ElseIf TypeOf Reply Is Action Then
+                                   CType(Reply, Action)()
+                               Else
+                                   Messenger.WindowCommand(CInt(Reply))
+                               End If
                            End Sub
+        Timers.Add(T)
         T.Start()
     End Sub
 
@@ -135,6 +168,17 @@ Public MustInherit Class Harness
 
     Protected Shared Sub Key(ByVal control As Control, ByVal keyData As Keys)
         Raise(control, "OnKeyDown", New KeyEventArgs(keyData))
+    End Sub
+
+    ''' <summary>Selects the item with this text in a list or the command box.</summary>
+    Protected Shared Sub Pick(ByVal list As Object, ByVal text As String)
+        For i As Integer = 0 To list.Items.Count - 1
+            If Trim(list.Items(i).ToString) = text Then
+                list.SelectedIndex = i
+                Exit Sub
+            End If
+        Next
+        Throw New Exception("No item " & text)
     End Sub
 
     ''' <summary>What sqlite3 answers to the query on the test's Callbase.dat.</summary>
