@@ -400,7 +400,7 @@ Partial Public Class Form1
         ' Results above 3 from SaveCommand mean the pending command edit must stay, so the search
         ' does not move the selection.
         If Result > 3 Then
-            TxtSearch.AppendText("")
+            TxtSearch.Select(TxtSearch.TextLength, 0)
             Exit Sub
         End If
 
@@ -462,8 +462,8 @@ Partial Public Class Form1
         IsBlocked = False
         If LstSearch.Items.Count > 0 Then PnlSearch.Visible = True
         TxtSearch.Focus()
-        ' An empty append puts the caret back at the end of the typed text.
-        If TxtSearch.Text <> "" Then TxtSearch.AppendText("")
+        ' The caret goes back to the end of the typed text.
+        If TxtSearch.Text <> "" Then TxtSearch.Select(TxtSearch.TextLength, 0)
     End Sub
 
     Private Sub MsgTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MsgTimer.Tick
