@@ -36,6 +36,18 @@ Public Class SpecialTests
         Assert.Equal("1 2 3 4", Query("select group_concat(ID, ' ') from Patter where ID between 1 and 1500"))
     End Sub
 
+    ''' <summary>Each phrase, added and confirmed, is refused with its message.</summary>
+    Private Shared Sub AddingIsRefused(ByVal refused As Dictionary(Of String, String))
+        For Each Rule In refused
+            Ui(Sub()
+                   Form1.TxtSpecial.Text = Rule.Key
+                   Answer(1322, 1320)
+                   Form1.BtAddPatter.PerformClick()
+                   Assert.Equal(Rule.Value, Shown.Last)
+               End Sub)
+        Next
+    End Sub
+
     <Fact>
     Public Sub PatterRulesRefuse()
         Dim Refused As New Dictionary(Of String, String) From {
@@ -44,14 +56,7 @@ Public Class SpecialTests
             {"Heads Start", "This phrase already exists as a module."},
             {"Circle Left", "This phrase already exists as a command."}}
         Ui(Sub() Form1.OptPatter.Checked = True)
-        For Each Rule In Refused
-            Ui(Sub()
-                   Form1.TxtSpecial.Text = Rule.Key
-                   Answer(1322, 1320)
-                   Form1.BtAddPatter.PerformClick()
-                   Assert.Equal(Rule.Value, Shown.Last)
-               End Sub)
-        Next
+        AddingIsRefused(Refused)
         Assert.Equal("4", Query("select count(*) from Patter where ID between 1 and 1500"))
     End Sub
 
@@ -98,14 +103,7 @@ Public Class SpecialTests
                Assert.Equal("A module must have at least 2 calls.", Shown.Last)
                Form1.LbCall2.Tag = "102"
            End Sub)
-        For Each Rule In Refused
-            Ui(Sub()
-                   Form1.TxtSpecial.Text = Rule.Key
-                   Answer(1322, 1320)
-                   Form1.BtAddPatter.PerformClick()
-                   Assert.Equal(Rule.Value, Shown.Last)
-               End Sub)
-        Next
+        AddingIsRefused(Refused)
         Assert.Equal("3", Query("select count(*) from Patter where ID > 1500"))
     End Sub
 End Class
