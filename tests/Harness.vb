@@ -43,16 +43,16 @@ Public MustInherit Class Harness
     Protected Sub New(Optional ByVal start As Boolean = True)
         If UiContext Is Nothing Then
             Dim Ready As New ManualResetEvent(False)
-            Dim Ui As New Thread(Sub()
-                                     Dim Anchor As New Control()
-                                     Anchor.CreateControl()
-                                     UiContext = SynchronizationContext.Current
-                                     Ready.Set()
-                                     Application.Run()
-                                 End Sub)
-            Ui.IsBackground = True
-            Ui.SetApartmentState(ApartmentState.STA)
-            Ui.Start()
+            Dim FormsThread As New Thread(Sub()
+                                              Dim Anchor As New Control()
+                                              Anchor.CreateControl()
+                                              UiContext = SynchronizationContext.Current
+                                              Ready.Set()
+                                              Application.Run()
+                                          End Sub)
+            FormsThread.IsBackground = True
+            FormsThread.SetApartmentState(ApartmentState.STA)
+            FormsThread.Start()
             Ready.WaitOne()
         End If
         IO.Directory.CreateDirectory(Folder)
