@@ -167,11 +167,11 @@ Fehler1:
         Dim ListLine As String = ""
         Dim CmdLines() As String
 
-        ' Pending edits are saved first. A result below 3 puts the controls back to the last
+        ' Pending edits are saved first. A result above 3 puts the controls back to the last
         ' recorded SelOptions and leaves the list as it was.
         If CmdChanged Then
             Result = SaveCommand(True)
-            If Result < 3 Then
+            If Result > 3 Then
                 GetOptions(True)
                 Exit Sub
             End If

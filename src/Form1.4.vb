@@ -330,10 +330,10 @@ Partial Public Class Form1
                 Result = SavePatter(False, True)
                 If Result = 1 Then Exit Sub
         End Select
+        TxtSpecial.Text = ""
         PtrChanged = False
         ModChanged = False
         TxtSpecial.BackColor = Color.White
-        TxtSpecial.Text = ""
         OptType4.Checked = False
     End Sub
     Private Sub BtAddPatter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtAddPatter.Click

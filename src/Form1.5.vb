@@ -65,8 +65,7 @@ Partial Public Class Form1
         ' phrase may match its own row only when editing.
         For i = 0 To DsPatter.Tables("Patter").Rows.Count - 1
             If DsPatter.Tables("Patter").Rows(i).Item(1).ToString.ToLower = cTxt.ToLower Then
-                ' i is a table row, while IndxP is the list position of the selected item.
-                If IsNew = True Or i <> IndxP Then
+                If IsNew = True Or i <> IndxGrid Then
                     MsgTxt = "This phrase already exists as patter."
                     Messenger.ShowMsg(MsgTxt, MessageBoxButtons.OK)
                     Return 1
@@ -314,8 +313,7 @@ Partial Public Class Form1
                         ' stored either way.
                         SelExtern = MsgTxt.Substring(2, 14)
                         If EditMode = False Then
-                            MsgTxt = "Callarama program selection has changed. Update vocabulary now?"
-                            Messenger.ShowMsg(MsgTxt, MessageBoxButtons.YesNo)
+                            Messenger.ShowMsg("Callarama program selection has changed. Update vocabulary now?", MessageBoxButtons.YesNo)
                             If Messenger.DialogResult = Windows.Forms.DialogResult.Yes Then
                                 UpdateVoice(False)
                             End If
@@ -411,7 +409,7 @@ Partial Public Class Form1
         Dim txtLen As Integer
         Dim Indx As Integer
         Dim ID As Integer
-        Dim Found As Integer
+        Dim Found As Integer = -1
         Dim HasAlias As Boolean
 
         Dim tTxt As String
@@ -430,7 +428,7 @@ Partial Public Class Form1
                 txtLen = Len(tTxt)
                 cTxt2 = Trim(cTxt).Substring(0, Len(tTxt))
                 If cTxt2.ToLower = tTxt Then
-                    If Found = 0 Then Found = Indx
+                    If Found = -1 Then Found = Indx
                     ID = CType(LstCommands.Items(Indx), LstItem).LstItemID
                     HasAlias = CType(LstCommands.Items(Indx), LstItem).LstItemCheck
                     LstSearch.Items.Add(New LstItem(ID, cTxt, HasAlias))
@@ -451,10 +449,9 @@ Partial Public Class Form1
         Next
 
         IsBlocked = True
-        ' Found stays 0 when nothing matched, so a prefix match at index 0 also leaves the
-        ' selection empty.
+        ' Found stays -1 when nothing matched, which leaves the selection empty.
         Select Case Found
-            Case 0
+            Case -1
                 LstCommands.SelectedIndex = -1
             Case Else
                 LstCommands.SelectedIndex = Found

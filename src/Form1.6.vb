@@ -135,7 +135,7 @@ Partial Public Class Form1
         ElseIf Edit = True Then
             SelOptions = "10000010000000010"
             GetOptions(True)
-            ListCommands(False)
+            OptType0_CheckedChanged("", System.EventArgs.Empty)
             LoadCommands()
             VoiceChanged = False
             BtUpdate.Enabled = False
@@ -549,6 +549,13 @@ Partial Public Class Form1
         LbCall2.Text = ""
         LbCall3.Text = ""
         LbCall4.Text = ""
+        LbCall5.Text = ""
+        ' The tags are what SaveModule stores, so they are cleared with the labels.
+        LbCall1.Tag = "0"
+        LbCall2.Tag = "0"
+        LbCall3.Tag = "0"
+        LbCall4.Tag = "0"
+        LbCall5.Tag = "0"
         TxtSpecial.Text = DirectCast(LstModules.SelectedItem, LstItem).LstItemText
         MD = DirectCast(LstModules.SelectedItem, LstItem).LstItemID
         ' IndxGrid is the module's row in DsModules. It can differ from the list index when the

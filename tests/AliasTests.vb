@@ -73,16 +73,38 @@ Public Class AliasTests
     End Sub
 
     <Fact>
+    Public Sub CancelOnViewSwitchKeepsEditAndNoDropsIt()
+        Ui(Sub()
+               Form1.Txt1.Text = "Circle Rightward"
+               Answer(1321)
+               Form1.OptType1.Checked = True
+               Assert.True(Form1.OptType0.Checked)
+               Assert.Equal("Circle Right", Form1.Txt0.Text)
+               Assert.Equal("Circle Rightward", Form1.Txt1.Text)
+               Answer(1323)
+               Form1.OptType2.Checked = True
+               Assert.Equal("Boys", Trim(Form1.LstCommands.Text))
+           End Sub)
+        Assert.Equal({"Save changes to 'Circle Right'?", "Save changes to 'Circle Right'?"}, Shown.Skip(1))
+        Assert.Equal("", Query("select Voice1 from Calls where CallID = 102"))
+    End Sub
+
+    <Fact>
     Public Sub UpdateVoiceMakesNewAliasHeard()
         Ui(Sub()
                Form1.OptCall.Checked = True
+               Form1.OptType1.Checked = True
+               Pick(Form1.LstCommands, "Circle Right")
                Form1.Txt1.Text = "Go Right"
                Form1.BtSave.PerformClick()
                Say("Go Right")
                Assert.True(Form1.BtUpdate.Enabled)
                Form1.BtUpdate.PerformClick()
                Assert.False(Form1.BtUpdate.Enabled)
+               Assert.Equal("ALL COMMANDS A-Z", Form1.LbType.Text)
                Say("Go Right")
+               Say("Close Editor")
+               Assert.False(EditMode)
            End Sub)
         Assert.Equal("998 102", Posted())
     End Sub

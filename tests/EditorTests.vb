@@ -89,6 +89,10 @@ Public Class EditorTests
     <Fact>
     Public Sub SearchSelectsFirstMatchAndListsMatches()
         Ui(Sub()
+               Form1.TxtSearch.Text = "a one"
+               Assert.Equal("A One Off", Trim(Form1.LstCommands.Text))
+               Form1.TxtSearch.Text = "zzz"
+               Assert.Equal(-1, Form1.LstCommands.SelectedIndex)
                Form1.TxtSearch.Text = "circle"
                Assert.Equal("Circle Left", Trim(Form1.LstCommands.Text))
                Assert.True(Form1.PnlSearch.Visible)

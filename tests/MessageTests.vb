@@ -28,6 +28,7 @@ Public Class MessageTests
         Ui(Sub() Answer(1322))
         Send("PP11101101001000C0020800392S100")
         Assert.Equal("Callarama program selection has changed. Update vocabulary now?", Shown.Last)
+        Assert.Equal("RP11101101001000C0020800392S100", Query("select Name from Patter where ID = 0"))
         Ui(Sub()
                Assert.Equal("11101101001000", SelExtern)
                Say("Swing")

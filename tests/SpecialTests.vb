@@ -57,7 +57,14 @@ Public Class SpecialTests
             {"Circle Left", "This phrase already exists as a command."}}
         Ui(Sub() Form1.OptPatter.Checked = True)
         AddingIsRefused(Refused)
-        Assert.Equal("4", Query("select count(*) from Patter where ID between 1 and 1500"))
+        Ui(Sub()
+               Pick(Form1.LstPatter, "Nice and easy")
+               Form1.TxtSpecial.Text = "Look at that"
+               Answer(1320)
+               Form1.BtSavePatter.PerformClick()
+               Assert.Equal("This phrase already exists as patter.", Shown.Last)
+           End Sub)
+        Assert.Equal("Here we go|Keep it moving|Nice and easy|Look at that", Query("select group_concat(Name, '|') from Patter where ID between 1 and 1500"))
     End Sub
 
     <Fact>
@@ -86,6 +93,26 @@ Public Class SpecialTests
                Form1.BtDeletePatter.PerformClick()
            End Sub)
         Assert.Equal("", Query("select Name from Patter where ID = 1504"))
+        Ui(Sub()
+               Pick(Form1.LstModules, "Heads Start")
+               Assert.Equal("", Form1.LbCall3.Text)
+               Form1.TxtSpecial.Text = "Heads Start Now"
+               Form1.BtSavePatter.PerformClick()
+           End Sub)
+        Assert.Equal("11010105000000000000#Heads Start Now", Query("select Name from Patter where ID = 1502"))
+    End Sub
+
+    <Fact>
+    Public Sub ClosingSpecialLeavesNothingToSave()
+        Ui(Sub()
+               Form1.OptPatter.Checked = True
+               Pick(Form1.LstPatter, "Nice and easy")
+               Form1.BtClosePatter.PerformClick()
+               Dim Asked As Integer = Shown.Count
+               Answer(1321)
+               Form1.OptType4.Checked = True
+               Assert.Equal(Asked, Shown.Count)
+           End Sub)
     End Sub
 
     <Fact>
