@@ -181,6 +181,10 @@ Fehler1:
 
         CmdChanged = False
         LstCommands.Items.Clear()
+        ' Mono's inner list of a Simple combo box keeps its old top row when the new items fit
+        ' without a scrollbar, and so shows none of them: a change of style gives a new inner list.
+        LstCommands.DropDownStyle = ComboBoxStyle.DropDown
+        LstCommands.DropDownStyle = ComboBoxStyle.Simple
         LstCommands.ResetText()
         LstSort.Items.Clear()
         LstNames.Items.Clear()

@@ -135,7 +135,8 @@ Partial Class Form2
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(288, 186)
+        ' 18 more than the controls need: Mono draws a tool window's caption inside its client size.
+        Me.ClientSize = New System.Drawing.Size(288, 204)
         Me.ControlBox = False
         Me.Controls.Add(Me.BtEnd)
         Me.Controls.Add(Me.BtContinue)

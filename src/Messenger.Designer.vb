@@ -59,7 +59,8 @@ Partial Class Messenger
         'BtYes
         '
         Me.BtYes.BackColor = System.Drawing.SystemColors.ButtonFace
-        Me.BtYes.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        ' 8 pt like its siblings: at 8.25 pt Mono draws no caption on a button this high.
+        Me.BtYes.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtYes.Location = New System.Drawing.Point(36, 88)
         Me.BtYes.Name = "BtYes"
         Me.BtYes.Size = New System.Drawing.Size(52, 20)
