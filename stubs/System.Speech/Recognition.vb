@@ -1,9 +1,11 @@
 ' Stand-in for System.Speech's recognizer, which needs Windows and a microphone. The default
 ' audio device is standard input: each line typed is one utterance, matched against the loaded
-' SRGS grammars (see SrgsGrammar.vb), and the events reach the thread that called RecognizeAsync.
+' SRGS grammars (see SrgsGrammar.vb), and the events reach the thread that called RecognizeAsync
+' while the program has a form open.
 Imports System.Globalization
 Imports System.Speech.Recognition.SrgsGrammar
 Imports System.Threading
+Imports System.Windows.Forms
 
 Namespace System.Speech.Recognition
 
@@ -102,18 +104,41 @@ Namespace System.Speech.Recognition
             Listener.Start()
         End Sub
 
+        Private Structure PollFd
+            Public Fd As Integer
+            Public Events As Short
+            Public Revents As Short
+        End Structure
+
+        Private Declare Function poll Lib "libc" (ByRef fds As PollFd, ByVal nfds As UInteger, ByVal timeout As Integer) As Integer
+
         Private Sub Listen()
-            Dim Line As String = Console.ReadLine()
-            Do While Line IsNot Nothing
-                Dim Heard As String = Line
-                If Recognizing AndAlso Heard.Trim <> "" Then
-                    If Context Is Nothing Then
-                        EmulateRecognize(Heard)
-                    Else
-                        Context.Post(Sub(state) If Recognizing Then EmulateRecognize(Heard), Nothing)
+            Dim Input As IO.Stream = Console.OpenStandardInput()
+            Dim Decoder As Text.Decoder = Console.InputEncoding.GetDecoder()
+            Dim Bytes(4095) As Byte, Chars(4095) As Char
+            Dim Waiting As New PollFd With {.Fd = 0, .Events = 1}
+            Dim Typed As String = ""
+            Do
+                ' Standard input is read only once poll finds some waiting, so this thread never
+                ' sits in a read: Mono's shutdown ends such a thread, and now and then waits for it
+                ' for ever.
+                If poll(Waiting, 1, 250) < 1 Then Continue Do
+                Dim Count As Integer = Input.Read(Bytes, 0, Bytes.Length)
+                If Count = 0 Then Exit Sub
+                Typed &= New String(Chars, 0, Decoder.GetChars(Bytes, 0, Count, Chars, 0))
+                Dim Lines As String() = Typed.Split(ControlChars.Lf)
+                Typed = Lines(Lines.Length - 1)
+                For i As Integer = 0 To Lines.Length - 2
+                    Dim Heard As String = Lines(i).TrimEnd(ControlChars.Cr)
+                    If Recognizing AndAlso Heard.Trim <> "" Then
+                        If Context Is Nothing Then
+                            EmulateRecognize(Heard)
+                        Else
+                            ' Once the forms have closed, the program's handlers would only make new ones.
+                            Context.Post(Sub(state) If Recognizing AndAlso Application.OpenForms.Count > 0 Then EmulateRecognize(Heard), Nothing)
+                        End If
                     End If
-                End If
-                Line = Console.ReadLine()
+                Next
             Loop
         End Sub
 
