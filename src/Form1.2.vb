@@ -16,6 +16,7 @@ Partial Public Class Form1
         ' becomes 474 pixels.
         Dim D As Single = g.DpiX / 96
         DpiF = D
+        g.Dispose()
 
         ' set the window size
         Me.Width = 316F * DpiF

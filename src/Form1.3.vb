@@ -225,7 +225,7 @@ Fehler1:
 
             ' LstNames gets every named call that passes the checks above, whatever the group
             ' filter.
-            LstNames.Items.Add(Format(CallID, "0000" & CommandName))
+            LstNames.Items.Add(Format(CallID, "0000") & CommandName)
             ' SelList has one character per CGroup, so CGroup must be 1 to 14. Example:
             ' "11110011001000" shows groups 1-4, 7, 8 and 11.
             If SelList.Substring((CGroup - 1), 1) = "1" Then
@@ -276,8 +276,7 @@ Fehler1:
                 Next
             Next
         End If
-        ' With exactly one item, nothing is selected.
-        If LstCommands.Items.Count > 1 Then LstCommands.SelectedIndex = 0
+        If LstCommands.Items.Count > 0 Then LstCommands.SelectedIndex = 0
         GetOptions(False)
         TxtSearch.Text = ""
         TxtSearch.Focus()

@@ -81,6 +81,8 @@ Partial Public Class Form1
                 If DsModules.Tables("Patter").Rows(p).Item(1).ToString.Substring(21).ToLower = Trg.ToLower Then
                     MsgTxt = "This phrase already exists as a module."
                     Messenger.ShowMsg(MsgTxt, MessageBoxButtons.OK)
+                    ' Dropped as on No, so callers that move on are not asked again.
+                    RestoreCommandNames()
                     Return 1
                 End If
             Next
@@ -115,8 +117,8 @@ Partial Public Class Form1
                 Next
             End If
         Next
-        ' The flag and colour are cleared before writing. On a failed write, RestoreCommandNames
-        ' puts the loaded values back.
+        ' The flag and colour are cleared before writing. On a failed write, the table's rows and
+        ' RestoreCommandNames' fields get the loaded values back.
         CmdChanged = False
         PnlCommands.BackColor = ColBack
 
@@ -133,6 +135,7 @@ Partial Public Class Form1
         Catch ex As Exception
             MsgTxt = "Could not save command"
             Messenger.ShowMsg(MsgTxt, MessageBoxButtons.OK)
+            DsCalls.Tables("Calls").RejectChanges()
             RestoreCommandNames()
             Return 3
         End Try
@@ -299,6 +302,7 @@ Partial Public Class Form1
                 Catch ex As Exception
                     MsgTxt = "Could not delete module"
                     Messenger.ShowMsg(MsgTxt, MessageBoxButtons.OK)
+                    DsModules.Tables("Patter").RejectChanges()
                 End Try
                 ListModules()
             Case True
@@ -314,6 +318,7 @@ Partial Public Class Form1
                 Catch ex As Exception
                     MsgTxt = "Could not delete patter"
                     Messenger.ShowMsg(MsgTxt, MessageBoxButtons.OK)
+                    DsPatter.Tables("Patter").RejectChanges()
                 End Try
                 ListPatter()
         End Select
@@ -570,9 +575,9 @@ Partial Public Class Form1
         Gmd(3) = CommandNames(4)
         Gmd(4) = CommandNames(5)
         Gmd(5) = CommandNames(6)
-        ' Aliases are compared as one joined string, ignoring case, together with the enabled
-        ' flag.
-        CmdName2 = Gmd(0) + Gmd(1) + Gmd(2) + Gmd(3) + Gmd(4) + Gmd(5)
+        ' Aliases are compared as one string joined with "|", ignoring case, together with the
+        ' enabled flag.
+        CmdName2 = Gmd(0) + "|" + Gmd(1) + "|" + Gmd(2) + "|" + Gmd(3) + "|" + Gmd(4) + "|" + Gmd(5)
 
         Gmd(0) = Trim(Txt1.Text)
         Gmd(1) = Trim(Txt2.Text)
@@ -580,11 +585,11 @@ Partial Public Class Form1
         Gmd(3) = Trim(Txt4.Text)
         Gmd(4) = Trim(Txt5.Text)
         Gmd(5) = Trim(Txt6.Text)
-        CmdName1 = Gmd(0) + Gmd(1) + Gmd(2) + Gmd(3) + Gmd(4) + Gmd(5)
+        CmdName1 = Gmd(0) + "|" + Gmd(1) + "|" + Gmd(2) + "|" + Gmd(3) + "|" + Gmd(4) + "|" + Gmd(5)
 
         ' When all six aliases are empty, the call is forced to enabled. IsBlocked is set so that
         ' handlers checking it ignore the change.
-        If Trim(CmdName1) = "" Then
+        If CmdName1 = "|||||" Then
             IsBlocked = True
             ChkEnable.Checked = True
             IsBlocked = False

@@ -118,6 +118,7 @@ Partial Public Class Form1
         Catch ex As Exception
             MsgTxt = "Could not save patter."
             Messenger.ShowMsg(MsgTxt, MessageBoxButtons.OK)
+            DsPatter.Tables("Patter").RejectChanges()
             Return 0
         End Try
 

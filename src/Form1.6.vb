@@ -518,6 +518,7 @@ Partial Public Class Form1
         Catch ex As Exception
             MsgTxt = "Could not save module."
             Messenger.ShowMsg(MsgTxt, MessageBoxButtons.OK)
+            DsModules.Tables("Patter").RejectChanges()
             Return (0)
         End Try
         ModChanged = False

@@ -56,6 +56,8 @@ Public Class Messenger
         Me.ButTimer.Interval = 200
         Me.ButTimer.Enabled = True
         Me.ShowDialog()
+        ' An OK clicked before the 4 s close would leave the timer to close the hidden form.
+        Me.ButTimer.Enabled = False
     End Sub
 
     Public Sub WindowCommand(ByVal ID As Integer)

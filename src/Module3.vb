@@ -4,7 +4,8 @@ Imports System.Speech.Synthesis
 
 Module Module3
 
-    Private recognizer As SpeechRecognitionEngine = New SpeechRecognitionEngine(New System.Globalization.CultureInfo(System.Globalization.CultureInfo.CurrentUICulture.Name))
+    ' InitVoice creates the engine, so a failure to make one reaches its error trap.
+    Private recognizer As SpeechRecognitionEngine
     Private commandsgrammar As New GrammarBuilder
     Private callgrammar As New GrammarBuilder
     Private Synthesizer As New SpeechSynthesizer
@@ -138,6 +139,7 @@ Module Module3
 
     Private Sub recognizer_SpeechRecognized(ByVal sender As Object, ByVal e5 As System.Speech.Recognition.SpeechRecognizedEventArgs)
         Dim SndValue As Boolean = True
+        Dim Listen As Integer
 
         On Error Resume Next
 
@@ -166,7 +168,9 @@ Module Module3
             GetSemanticValue("af1", e5)
         ElseIf Pause = SndValue Then
             'see if listen
-            If CInt(Val(e5.Result.Semantics("ca1").Value.ToString)) = 1402 Then
+            ' A phrase without ca1 throws here and leaves Listen at 0, outside the If.
+            Listen = CInt(Val(e5.Result.Semantics("ca1").Value.ToString))
+            If Listen = 1402 Then
                 If ListenBlock = False Then
                     My.Computer.Audio.Stop()
                     Play(10000, 75)
@@ -215,9 +219,11 @@ Module Module3
                 Form1.LbCommand.Text = Form1.LbCommand.Text & CStr(Form1.LstNames.Items(i)).Substring(4).ToUpper & " "
 
                 Select Case comval
-                    ' Outside edit mode, codes below 1400 or above 1500 go to the calling
-                    ' application and 1401-1406 or 1452-1453 go to Form1. Other codes only show up
-                    ' in the label.
+                    ' Outside edit mode, codes below 1400 or above 1500 other than 1320-1323 go to
+                    ' the calling application and 1401-1406 or 1452-1453 go to Form1. Other codes
+                    ' only show up in the label.
+                    Case 1320 To 1323
+                        ' Already handled by the first Select.
                     Case Is < 1400, Is > 1500
                         k = Form1.SendMessageToCallarama(comval)
                     Case 1401 To 1406, 1452 To 1453
@@ -228,6 +234,8 @@ Module Module3
                 Select Case comval
                     ' In edit mode, codes 1400 to 1499 drive Form1, but not while the Messenger
                     ' window is shown.
+                    Case 1320 To 1323
+                        ' Already handled by the first Select.
                     Case 1400 To 1499
 
                         If Messenger.Visible = False Then
@@ -275,8 +283,7 @@ Module Module3
         ' carries on, so all steps run and the dialog lists every failed one.
         On Error GoTo ErrTrap
         Dim ErrOn As Integer = 1
-        ' Replaces the engine built with the field by the default recognizer; its culture, not the
-        ' UI culture, sets the language.
+        ' The default recognizer; its culture, not the UI culture, sets the language.
         recognizer = New SpeechRecognitionEngine
         MsgTxt = recognizer.RecognizerInfo.Culture.Name.ToString
         Form1.LbLng.Text = MsgTxt

@@ -68,6 +68,10 @@ Public Class AliasTests
                Pick(Form1.LstCommands, "Square Thru")
                Assert.Equal("Save changes to 'Circle Right'?", Shown.Last)
                Assert.Equal("Square Thru", Form1.Txt0.Text)
+               Form1.Txt1.Text = "Circle Around"
+               Answer(1322, 1320, 1323)
+               Pick(Form1.LstCommands, "Circle Right")
+               Assert.Equal("This phrase already exists as a module.", Shown.Last)
            End Sub)
         Assert.Equal("", Query("select Voice1 from Calls where CallID = 102"))
     End Sub

@@ -34,6 +34,14 @@ Public Class SpecialTests
                Form1.BtDeletePatter.PerformClick()
            End Sub)
         Assert.Equal("1 2 3 4", Query("select group_concat(ID, ' ') from Patter where ID between 1 and 1500"))
+        Query("create trigger kept before delete on Patter begin select raise(abort, 'kept'); end")
+        Ui(Sub()
+               Pick(Form1.LstPatter, "Nice and easy")
+               Answer(1322, 1320)
+               Form1.BtDeletePatter.PerformClick()
+               Assert.Equal("Could not delete patter", Shown.Last)
+               Pick(Form1.LstPatter, "Nice and easy")
+           End Sub)
     End Sub
 
     ''' <summary>Each phrase, added and confirmed, is refused with its message.</summary>

@@ -36,6 +36,7 @@ Public Class VoiceTests
                Say("Stop Listening")
                Assert.Equal("L", Form1.LbListen.Text)
                Say("Circle Left")
+               Say("Heads")
                Assert.True(Pause)
                Say("Start Listening")
                Assert.False(Pause)
@@ -69,7 +70,9 @@ Public Class VoiceTests
     <Fact>
     Public Sub SpokenAnswerClosesMessage()
         Ui(Sub()
+               Say("OK")
                Say("Open Editor")
+               Form1.OptCall.Checked = True
                Pick(Form1.LstCommands, "Circle Right")
                Form1.Txt1.Text = "Circle Rightward"
                Answer("Cancel")
@@ -77,6 +80,7 @@ Public Class VoiceTests
                Assert.Equal("Save changes to 'Circle Right'?", Shown.Last)
                Assert.True(EditMode)
            End Sub)
+        Assert.Equal("998 1320", Posted())
     End Sub
 
     <Fact>
