@@ -81,7 +81,7 @@ Partial Public Class Form1
                 If DsModules.Tables("Patter").Rows(p).Item(1).ToString.Substring(21).ToLower = Trg.ToLower Then
                     MsgTxt = "This phrase already exists as a module."
                     Messenger.ShowMsg(MsgTxt, MessageBoxButtons.OK)
-                    ' Dropped as on No, so callers that move on are not asked again.
+                    ' The edit is dropped, so callers that move on are not asked again.
                     RestoreCommandNames()
                     Return 1
                 End If
