@@ -153,7 +153,7 @@ Public MustInherit Class Harness
 
     ''' <summary>Says the words to the program's recognizer.</summary>
     Protected Shared Sub Say(ByVal words As String)
-        Dim Field As FieldInfo = GetType(Form1).Assembly.GetType("CallaramaVoice.Module3").GetField("recognizer", BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim Field As FieldInfo = GetType(Form1).Assembly.GetType("CallaramaVoice.Voice").GetField("recognizer", BindingFlags.NonPublic Or BindingFlags.Static)
         Field.GetValue(Nothing).EmulateRecognize(words)
     End Sub
 

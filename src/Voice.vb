@@ -2,7 +2,7 @@ Imports System.Speech
 Imports System.Speech.Recognition
 Imports System.Speech.Synthesis
 
-Module Module3
+Module Voice
 
     ' InitVoice creates the engine, so a failure to make one reaches its error trap.
     Private recognizer As SpeechRecognitionEngine

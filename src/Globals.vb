@@ -1,4 +1,4 @@
-Module Module1
+Module Globals
 
     ' IsBlocked makes control handlers ignore changes made by code; ListenBlock keeps a spoken
     ' "listen" from resuming; TopStatus keeps the top-most state while help is open. IsBlocked
