@@ -21,8 +21,7 @@ Partial Public Class Form1
         If Not CmdChanged Then PnlCommands.BackColor = ColBack : Return 0
         Dim Src, Trg As String
         Dim IndxA, s, n, m, o, p, q, z As Integer
-        Dim Bp As Boolean = False
-        Dim PatterTxt(6) As String
+        Dim AliasTxt(6) As String
 
         ' ListCommands rebuilds the list below, so the edited call's index is kept to reselect it
         ' afterwards.
@@ -35,16 +34,16 @@ Partial Public Class Form1
         End If
 
         ' Txt0 holds the call's own name. It sits in slot 0 so that no alias can repeat it.
-        PatterTxt(0) = Txt0.Text
-        PatterTxt(1) = Trim(Txt1.Text)
-        PatterTxt(2) = Trim(Txt2.Text)
-        PatterTxt(3) = Trim(Txt3.Text)
-        PatterTxt(4) = Trim(Txt4.Text)
-        PatterTxt(5) = Trim(Txt5.Text)
-        PatterTxt(6) = Trim(Txt6.Text)
+        AliasTxt(0) = Txt0.Text
+        AliasTxt(1) = Trim(Txt1.Text)
+        AliasTxt(2) = Trim(Txt2.Text)
+        AliasTxt(3) = Trim(Txt3.Text)
+        AliasTxt(4) = Trim(Txt4.Text)
+        AliasTxt(5) = Trim(Txt5.Text)
+        AliasTxt(6) = Trim(Txt6.Text)
 
         For s = 1 To 6
-            Trg = PatterTxt(s)
+            Trg = AliasTxt(s)
             ' Empty slots are allowed and are written back as empty strings.
             If Trg = "" Then Continue For
             If Len(Trg) < 3 Then
@@ -54,7 +53,7 @@ Partial Public Class Form1
             End If
             If AliasTest(Trg) = 1 Then Return 5
             For n = 0 To 6
-                If s <> n And PatterTxt(n).ToLower = Trg.ToLower Then
+                If s <> n And AliasTxt(n).ToLower = Trg.ToLower Then
                     MsgTxt = "'" + Trg + "' already exists in this command"
                     Messenger.ShowMsg(MsgTxt, MessageBoxButtons.OK)
                     Return 5
@@ -64,7 +63,7 @@ Partial Public Class Form1
 
         'Check for new pattern
         For m = 1 To 6
-            Trg = PatterTxt(m)
+            Trg = AliasTxt(m)
             For n = 0 To DsPatter.Tables("Patter").Rows.Count - 1
                 If DsPatter.Tables("Patter").Rows(n).Item(1).ToString.ToLower = Trg.ToLower Then
                     MsgTxt = "'" + Trg + "' already exists as patter"
@@ -76,7 +75,7 @@ Partial Public Class Form1
 
         'Check for module name
         For o = 1 To 6
-            Trg = PatterTxt(o)
+            Trg = AliasTxt(o)
             For p = 0 To DsModules.Tables("Patter").Rows.Count - 1
                 If DsModules.Tables("Patter").Rows(p).Item(1).ToString.Substring(21).ToLower = Trg.ToLower Then
                     MsgTxt = "This phrase already exists as a module."
@@ -96,7 +95,7 @@ Partial Public Class Form1
                 z = q : Continue For
             Else
                 For m = 1 To 6
-                    Trg = PatterTxt(m)
+                    Trg = AliasTxt(m)
                     ' Columns 2 to 8 hold the name and the six aliases. Column 9 is the enabled
                     ' flag.
                     For s = 2 To 8
@@ -124,7 +123,7 @@ Partial Public Class Form1
 
         Try
             For s = 1 To 6
-                Trg = PatterTxt(s)
+                Trg = AliasTxt(s)
                 DsCalls.Tables("Calls").Rows(z).Item(s + 2) = Trg
             Next
             DsCalls.Tables("Calls").Rows(z).Item(9) = ChkEnable.Checked
@@ -383,8 +382,7 @@ Partial Public Class Form1
         ' off" in Txt6 and pressing Enter.
         If Admin And e.KeyCode = Keys.Space Then
             Dim i As Integer = CType(LstCommands.SelectedItem, LstItem).LstItemID
-            Dim OK As Boolean
-            If i < 1200 Then OK = SendMessageToCallarama(i)
+            If i < 1200 Then SendMessageToCallarama(i)
         End If
     End Sub
     Private Sub LstCommands_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LstCommands.SelectedIndexChanged
@@ -443,15 +441,15 @@ Partial Public Class Form1
     Private Sub ChkIndent_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkIndent.CheckedChanged
         On Error Resume Next
         If IsBlocked Then Exit Sub
-        Dim Ptr As Integer = -1
-        Dim CIndx As String = ""
+        Dim SelID As Integer = -1
+        Dim SelText As String = ""
         Dim Found As Boolean
 
         ' The selected call is remembered by both text and ID, because ListCommands rebuilds the
         ' list.
         If LstCommands.SelectedIndex > -1 Then
-            Ptr = CType(LstCommands.Items(LstCommands.SelectedIndex), LstItem).LstItemID
-            CIndx = Trim(CType(LstCommands.Items(LstCommands.SelectedIndex), LstItem).LstItemText)
+            SelID = CType(LstCommands.Items(LstCommands.SelectedIndex), LstItem).LstItemID
+            SelText = Trim(CType(LstCommands.Items(LstCommands.SelectedIndex), LstItem).LstItemText)
         End If
         If OptType0.Checked Then
             Select Case ChkIndent.Checked
@@ -465,7 +463,7 @@ Partial Public Class Form1
         For i As Integer = 0 To LstCommands.Items.Count - 1
             ' Text is compared trimmed, so added leading or trailing spaces do not stop the match.
             ' The ID is the fallback when no text matches.
-            If (Trim(CType(LstCommands.Items(i), LstItem).LstItemText) = CIndx) Then
+            If (Trim(CType(LstCommands.Items(i), LstItem).LstItemText) = SelText) Then
                 LstCommands.SelectedIndex = i
                 Found = True
                 Exit For
@@ -473,7 +471,7 @@ Partial Public Class Form1
         Next
         If Not Found Then
             For i As Integer = 0 To LstCommands.Items.Count - 1
-                If (CType(LstCommands.Items(i), LstItem).LstItemID = Ptr) Then
+                If (CType(LstCommands.Items(i), LstItem).LstItemID = SelID) Then
                     LstCommands.SelectedIndex = i
                     Exit For
                 End If
@@ -567,25 +565,25 @@ Partial Public Class Form1
 
     Private Sub CheckChanges()
         Dim CmdName1, CmdName2 As String
-        Dim Gmd(5) As String
+        Dim AliasTxt(5) As String
 
-        Gmd(0) = CommandNames(1)
-        Gmd(1) = CommandNames(2)
-        Gmd(2) = CommandNames(3)
-        Gmd(3) = CommandNames(4)
-        Gmd(4) = CommandNames(5)
-        Gmd(5) = CommandNames(6)
+        AliasTxt(0) = CommandNames(1)
+        AliasTxt(1) = CommandNames(2)
+        AliasTxt(2) = CommandNames(3)
+        AliasTxt(3) = CommandNames(4)
+        AliasTxt(4) = CommandNames(5)
+        AliasTxt(5) = CommandNames(6)
         ' Aliases are compared as one string joined with "|", ignoring case, together with the
         ' enabled flag.
-        CmdName2 = Gmd(0) + "|" + Gmd(1) + "|" + Gmd(2) + "|" + Gmd(3) + "|" + Gmd(4) + "|" + Gmd(5)
+        CmdName2 = AliasTxt(0) + "|" + AliasTxt(1) + "|" + AliasTxt(2) + "|" + AliasTxt(3) + "|" + AliasTxt(4) + "|" + AliasTxt(5)
 
-        Gmd(0) = Trim(Txt1.Text)
-        Gmd(1) = Trim(Txt2.Text)
-        Gmd(2) = Trim(Txt3.Text)
-        Gmd(3) = Trim(Txt4.Text)
-        Gmd(4) = Trim(Txt5.Text)
-        Gmd(5) = Trim(Txt6.Text)
-        CmdName1 = Gmd(0) + "|" + Gmd(1) + "|" + Gmd(2) + "|" + Gmd(3) + "|" + Gmd(4) + "|" + Gmd(5)
+        AliasTxt(0) = Trim(Txt1.Text)
+        AliasTxt(1) = Trim(Txt2.Text)
+        AliasTxt(2) = Trim(Txt3.Text)
+        AliasTxt(3) = Trim(Txt4.Text)
+        AliasTxt(4) = Trim(Txt5.Text)
+        AliasTxt(5) = Trim(Txt6.Text)
+        CmdName1 = AliasTxt(0) + "|" + AliasTxt(1) + "|" + AliasTxt(2) + "|" + AliasTxt(3) + "|" + AliasTxt(4) + "|" + AliasTxt(5)
 
         ' When all six aliases are empty, the call is forced to enabled. IsBlocked is set so that
         ' handlers checking it ignore the change.
@@ -612,20 +610,18 @@ Partial Public Class Form1
         Else
             LstPatter.Sorted = False
         End If
-        Dim iNarr, jNdx As Integer
-        Dim Ikey As String
+        Dim jNdx As Integer
+        Dim Phrase As String
         For jNdx = 0 To DsPatter.Tables("Patter").Rows.Count - 1
-            Ikey = DsPatter.Tables("Patter").Rows(jNdx).Item(1).ToString
-            If Ikey = Trim(TxtSpecial.Text) Then iNarr = jNdx
+            Phrase = DsPatter.Tables("Patter").Rows(jNdx).Item(1).ToString
             ' LstItem keeps the row index jNdx, so a selection maps back to its row even when the
             ' list is sorted.
-            LstPatter.Items.Add(New LstItem(jNdx, Ikey, True))
+            LstPatter.Items.Add(New LstItem(jNdx, Phrase, True))
         Next
 
         LbPatter.Text = CStr(DsPatter.Tables("Patter").Rows.Count - 1) + "  PATTER PHRASES"
         IsBlocked = False
         LstPatter.SelectedIndex = -1
-        iNarr = -1
         TxtSpecial.Text = ""
         PtrChanged = False
         TxtSpecial.BackColor = System.Drawing.Color.White

@@ -8,9 +8,9 @@ Partial Public Class Form1
 
     Private Sub DatOpen()
         Dim ErrString As String = ""
-        Dim ErrAuton As String = ""
-        Dim Test1 As Boolean = False
-        Dim Test2 As Integer
+        Dim ErrCodes As String = ""
+        Dim ErrFound As Boolean = False
+        Dim SclOption As Integer
         Dim TmpCmd As String = ""
 
         Dim DsOption As New DataSet()
@@ -60,17 +60,17 @@ Partial Public Class Form1
         ' Rows(0) requires at least one option row with OptID 14; a missing row is logged as code
         ' "15". Val gives 0 for text that is not a number, so StartScl falls back to 1. Example: a
         ' value of "3" gives 1.5.
-        Test2 = Val(DsOption.Tables("Options").Rows(0).Item(1))
+        SclOption = Val(DsOption.Tables("Options").Rows(0).Item(1))
         ErrString = "16"
-        Select Case Test2
+        Select Case SclOption
             Case Is < 2, Is > 4
-                StartScl = CSng(1)
+                StartScl = 1
             Case 2
-                StartScl = CSng(1.25)
+                StartScl = 1.25
             Case 3
-                StartScl = CSng(1.5)
+                StartScl = 1.5
             Case 4
-                StartScl = CSng(1.75)
+                StartScl = 1.75
         End Select
         '-------------------------------------------------------------------------------------------
         'Calls
@@ -117,9 +117,9 @@ Partial Public Class Form1
         Dim CommandBuild As New OleDbCommandBuilder(DaMessage)
         DaMessage.Update(DsMessage, "Patter")
 
-        If Test1 Then
+        If ErrFound Then
             Form2.Chk4.Text = "X"
-            Form2.TxtData.Text = StrBasePath & " Code " & ErrAuton
+            Form2.TxtData.Text = StrBasePath & " Code " & ErrCodes
             Form2.ShowDialog()
             Form2.BtContinue.Focus()
             ' Ignore continues startup and Abort ends the whole process with End. Any other result
@@ -141,12 +141,12 @@ Partial Public Class Form1
             DaMessage.Update(DsMessage, "Patter")
             Exit Sub
         End If
-' Every failing step lands here. Its code is added to ErrAuton, and Resume Next carries on with
+' Every failing step lands here. Its code is added to ErrCodes, and Resume Next carries on with
 ' the statement after the one that failed. Several failures therefore give a list such as "15 20
 ' ". Startup is never cut short.
 Fehler1:
-        ErrAuton = ErrAuton & ErrString & " "
-        Test1 = True
+        ErrCodes = ErrCodes & ErrString & " "
+        ErrFound = True
         Resume Next
     End Sub
 
@@ -390,7 +390,6 @@ Fehler1:
 #Region "ButtonsClick"
 
     Private Sub LbExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LbExit.Click
-        Dim Success As Boolean
         On Error Resume Next
         Result = SaveCommand(True)
 
@@ -410,7 +409,7 @@ Fehler1:
             DsMessage.Tables("Patter").Rows(2).Item(1) = MessageInput
             Dim CommandBuild As New OleDbCommandBuilder(DaMessage)
             DaMessage.Update(DsMessage, "Patter")
-            Success = SendMessageToCallarama(999)
+            SendMessageToCallarama(999)
             ' Waits one second after the notice before the window closes.
             Sleep(1000)
         End If

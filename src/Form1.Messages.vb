@@ -193,13 +193,6 @@ Partial Public Class Form1
     Private Sub ChkAZ_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkAZ.CheckedChanged
         On Error Resume Next
 
-        Select Case PnlPatter.Visible
-            Case False
-
-            Case True
-
-        End Select
-
         If IsBlocked = True Then Exit Sub
 
         Dim pTxt As String
@@ -252,20 +245,19 @@ Partial Public Class Form1
         If Startup = False Then
             ' Outside startup, an unchanged message text is ignored, so each message is handled
             ' only once even if it is never marked read.
-            If MsgTxt = c Then Exit Sub
+            If MsgTxt = LastMessage Then Exit Sub
             LbReceive.BackColor = ColGreen
             ToolTip.SetToolTip(LbReceive, "RECEIVING FROM CALLARAMA")
         End If
-        c = MsgTxt
+        LastMessage = MsgTxt
 
         ' The timer is stopped while a message is processed so a tick cannot re-enter. It restarts
         ' at the end only outside startup; "R" restarts it at once.
         MsgTimer.Stop()
-        Dim ToSend As String = MsgTxt.Substring(0, 1)
-        Dim Result As Boolean
+        Dim MsgType As String = MsgTxt.Substring(0, 1)
         LbFlag.Text = MsgTxt
 
-        Select Case ToSend
+        Select Case MsgType
             Case "R"
                 MsgTimer.Start()
                 Return
@@ -283,14 +275,14 @@ Partial Public Class Form1
                 End If
         End Select
 
-        Dim LoadService As Boolean
+        Dim LoadWindow As Boolean
         Dim LoadList As Boolean
         Dim LoadPos As Boolean
 
         ' At startup the first letter selects how much state to load: "A" the list only, "X" also
         ' the docking position, "Z" also the window position itself.
         If Startup = True Then
-            Select Case ToSend
+            Select Case MsgType
                 Case "A"
                     LoadList = True
                 Case "X"
@@ -299,11 +291,11 @@ Partial Public Class Form1
                 Case "Z"
                     LoadList = True
                     LoadPos = True
-                    LoadService = True
+                    LoadWindow = True
             End Select
         End If
 
-        If ToSend = "P" Or LoadList = True Then
+        If MsgType = "P" Or LoadList = True Then
             Select Case Startup
                 Case True
                     SelExtern = MsgTxt.Substring(2, 14)
@@ -323,8 +315,8 @@ Partial Public Class Form1
             End Select
         End If
 
-        If ToSend = "C" Or LoadList = True Then
-            If Startup = True And LoadService = True Then
+        If MsgType = "C" Or LoadList = True Then
+            If Startup = True And LoadWindow = True Then
                 Me.Left = Int(MsgTxt.Substring(17, 5))
                 Me.Top = Int(MsgTxt.Substring(22, 5))
             End If
@@ -346,7 +338,7 @@ Partial Public Class Form1
             End If
         End If
 
-        If ToSend = "S" Then
+        If MsgType = "S" Then
             Dim newScl As Single
             ' Example: "125" gives 1.25. Only the four listed steps are accepted; anything else is
             ' ignored.
@@ -364,7 +356,7 @@ Partial Public Class Form1
         DaMessage.Update(DsMessage, "Patter")
 
         ' The reply is skipped while the docking position is being loaded, and on exit.
-        If LoadPos = False And ToSend <> "X" Then Result = SendMessageToCallarama(995)
+        If LoadPos = False And MsgType <> "X" Then SendMessageToCallarama(995)
 
         If Startup = False Then
             MsgTimer.Start()
@@ -407,11 +399,10 @@ Partial Public Class Form1
         PnlSearch.Visible = False
         Dim cTxt As String
         Dim cTxt2 As String
-        Dim txtLen As Integer
         Dim Indx As Integer
         Dim ID As Integer
         Dim Found As Integer = -1
-        Dim HasAlias As Boolean
+        Dim ShowCommand As Boolean
 
         Dim tTxt As String
         tTxt = TxtSearch.Text.ToLower
@@ -426,13 +417,12 @@ Partial Public Class Form1
             cTxt2 = ""
 
             If Len(Trim(cTxt)) >= Len(tTxt) Then
-                txtLen = Len(tTxt)
                 cTxt2 = Trim(cTxt).Substring(0, Len(tTxt))
                 If cTxt2.ToLower = tTxt Then
                     If Found = -1 Then Found = Indx
                     ID = CType(LstCommands.Items(Indx), LstItem).LstItemID
-                    HasAlias = CType(LstCommands.Items(Indx), LstItem).LstItemCheck
-                    LstSearch.Items.Add(New LstItem(ID, cTxt, HasAlias))
+                    ShowCommand = CType(LstCommands.Items(Indx), LstItem).LstItemCheck
+                    LstSearch.Items.Add(New LstItem(ID, cTxt, ShowCommand))
                 End If
             End If
 
@@ -443,8 +433,8 @@ Partial Public Class Form1
                 x = cTxt.ToLower.IndexOf(tTxt)
                 If x > 0 And Len(Trim(cTxt)) > 2 Then
                     ID = CType(LstCommands.Items(Indx), LstItem).LstItemID
-                    HasAlias = CType(LstCommands.Items(Indx), LstItem).LstItemCheck
-                    LstSearch.Items.Add(New LstItem(ID, cTxt, HasAlias))
+                    ShowCommand = CType(LstCommands.Items(Indx), LstItem).LstItemCheck
+                    LstSearch.Items.Add(New LstItem(ID, cTxt, ShowCommand))
                 End If
             End If
         Next
@@ -480,13 +470,13 @@ Partial Public Class Form1
                 LbListen.BackColor = ColGreen
                 LbListen.Text = "S"
                 ToolTip.SetToolTip(LbListen, "'Stop Listening'")
-                Result = SendMessageToCallarama(997)
+                SendMessageToCallarama(997)
             Case True
                 Pause = True
                 LbListen.BackColor = ColRed
                 LbListen.Text = "L"
                 ToolTip.SetToolTip(LbListen, "'Start Listening'")
-                Result = SendMessageToCallarama(996)
+                SendMessageToCallarama(996)
         End Select
     End Sub
 

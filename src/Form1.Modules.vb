@@ -36,7 +36,6 @@ Partial Public Class Form1
         Dim IntScl As Single
         Dim SclFont As Single
         Dim IdCon As Integer
-        Dim NewS As New SizeF
         Dim WinWidth As Integer
         Dim WinHeight As Integer
 
@@ -169,14 +168,11 @@ Partial Public Class Form1
 
     Private Sub LbAdjust_Click(sender As Object, e As EventArgs) Handles LbAdjust.Click
         On Error Resume Next
-        Dim WinPosU As Boolean
         Dim LeftDiff As Integer
         Dim TopDiff As Integer
         Dim Ofs As String
         Dim OffLeftOld As Integer
         Dim OffTopOld As Integer
-
-        WinPosU = ((LbReceive.BackColor <> ColGreen) Or (Not ChkDock.Checked))
 
         ' The window shrinks to a 316x24 bar while the docking view is shown, then returns to
         ' 636x424. Both sizes are scaled by DpiF and Scl.
@@ -287,8 +283,8 @@ Partial Public Class Form1
     Private Sub ListModCommands()
         On Error Resume Next
         Dim IdxC As Integer
-        Dim MD As Integer
-        Dim InList As Integer
+        Dim CallID As Integer
+        Dim CGroup As Integer
         Dim Slct As String
         Dim Cmd As String = ""
 
@@ -296,19 +292,19 @@ Partial Public Class Form1
         ' The blank first entry lets the user empty a call slot, because double-clicking it
         ' assigns ID 0.
         LstCalls.Items.Add(New LstItem(0, Space(80), True))
-        ' The mask is 14 flags, one per list. InList is a 1-based position in it, and only rows
+        ' The mask is 14 flags, one per list. CGroup is a 1-based position in it, and only rows
         ' whose flag is "1" are listed.
         Slct = SelExtern.Substring(0, 8) & "001000"
         For IdxC = 0 To DsCalls.Tables("Calls").Rows.Count - 1
-            MD = CInt(DsCalls.Tables("Calls").Rows(IdxC).Item(0))
-            InList = CInt(DsCalls.Tables("Calls").Rows(IdxC).Item(1))
-            If Slct.Substring(InList - 1, 1) = "1" Then
-                If MD <> 111 Then
+            CallID = CInt(DsCalls.Tables("Calls").Rows(IdxC).Item(0))
+            CGroup = CInt(DsCalls.Tables("Calls").Rows(IdxC).Item(1))
+            If Slct.Substring(CGroup - 1, 1) = "1" Then
+                If CallID <> 111 Then
                     If (IsDBNull(DsCalls.Tables("Calls").Rows(IdxC).Item(2).ToString)) Or (DsCalls.Tables("Calls").Rows(IdxC).Item(2).ToString = "") Then
                         Continue For
                     End If
                     Cmd = DsCalls.Tables("Calls").Rows(IdxC).Item(2).ToString
-                    LstCalls.Items.Add(New LstItem(MD, Cmd, True))
+                    LstCalls.Items.Add(New LstItem(CallID, Cmd, True))
                 End If
             End If
         Next
@@ -316,15 +312,15 @@ Partial Public Class Form1
         LstActives.Items.Clear()
         LstActives.Items.Add(New LstItem(0, Space(80), True))
         For IdxC = 0 To DsCalls.Tables("Calls").Rows.Count - 1
-            MD = CInt(DsCalls.Tables("Calls").Rows(IdxC).Item(0))
-            InList = CInt(DsCalls.Tables("Calls").Rows(IdxC).Item(1))
+            CallID = CInt(DsCalls.Tables("Calls").Rows(IdxC).Item(0))
+            CGroup = CInt(DsCalls.Tables("Calls").Rows(IdxC).Item(1))
             ' List 12 rows are shown here whatever the mask says.
-            If InList = 12 Then
+            If CGroup = 12 Then
                 If (IsDBNull(DsCalls.Tables("Calls").Rows(IdxC).Item(2).ToString)) Or (DsCalls.Tables("Calls").Rows(IdxC).Item(2).ToString = "") Then
                     Continue For
                 End If
                 Cmd = DsCalls.Tables("Calls").Rows(IdxC).Item(2).ToString
-                LstActives.Items.Add(New LstItem(MD, Cmd, True))
+                LstActives.Items.Add(New LstItem(CallID, Cmd, True))
             End If
         Next
     End Sub
@@ -332,10 +328,9 @@ Partial Public Class Form1
     Private Sub ListModules()
         On Error Resume Next
         Dim IdxM As Integer
-        Dim Module_Renamed As Integer
-        Dim Line_Renamed As String
+        Dim ModID As Integer
+        Dim ModLine As String
         Dim Txt As String
-        Dim ModIndex As Integer
 
         ' IsBlocked stops SelectedIndexChanged from calling SaveModule while the list is refilled.
         IsBlocked = True
@@ -346,18 +341,16 @@ Partial Public Class Form1
             LstModules.Sorted = False
         End If
         For IdxM = 0 To DsModules.Tables("Patter").Rows.Count - 1
-            Line_Renamed = DsModules.Tables("Patter").Rows(IdxM).Item(1).ToString
-            Module_Renamed = CInt(DsModules.Tables("Patter").Rows(IdxM).Item(0).ToString)
+            ModLine = DsModules.Tables("Patter").Rows(IdxM).Item(1).ToString
+            ModID = CInt(DsModules.Tables("Patter").Rows(IdxM).Item(0).ToString)
             ' Record layout: characters 0-19 are five 4-digit call IDs, character 20 is "#", and
             ' the phrase starts at 21.
-            Txt = Line_Renamed.Substring(21)
-            If (Txt = Trim(TxtSpecial.Text)) Then ModIndex = IdxM
-            LstModules.Items.Add(New LstItem(Module_Renamed, Txt, True))
+            Txt = ModLine.Substring(21)
+            LstModules.Items.Add(New LstItem(ModID, Txt, True))
         Next
         IsBlocked = False
 
         LstModules.SelectedIndex = -1
-        ModIndex = -1
         TxtSpecial.Text = ""
         ModChanged = False
         TxtSpecial.BackColor = Color.White
@@ -536,7 +529,7 @@ Partial Public Class Form1
         On Error Resume Next
         Dim SvText As String
         Dim InCall As Integer
-        Dim MD As Integer
+        Dim ModID As Integer
         Dim IdxG As Integer
         Dim IdxC As Integer
 
@@ -558,15 +551,15 @@ Partial Public Class Form1
         LbCall4.Tag = "0"
         LbCall5.Tag = "0"
         TxtSpecial.Text = DirectCast(LstModules.SelectedItem, LstItem).LstItemText
-        MD = DirectCast(LstModules.SelectedItem, LstItem).LstItemID
+        ModID = DirectCast(LstModules.SelectedItem, LstItem).LstItemID
         ' IndxGrid is the module's row in DsModules. It can differ from the list index when the
         ' list is sorted.
         IndxP = LstModules.SelectedIndex
         BtTest.Tag = ""
 
         For IdxG = 0 To DsModules.Tables("Patter").Rows.Count - 1
-            If CInt(DsModules.Tables("Patter").Rows(IdxG).Item(0)) = MD Then
-                BtTest.Tag = CStr(MD)
+            If CInt(DsModules.Tables("Patter").Rows(IdxG).Item(0)) = ModID Then
+                BtTest.Tag = CStr(ModID)
                 IndxGrid = IdxG
                 Exit For
             End If
@@ -649,30 +642,30 @@ Partial Public Class Form1
 
     Private Sub LstCalls_DoubleClick(sender As Object, e As EventArgs) Handles LstCalls.DoubleClick
         On Error Resume Next
-        Dim MD As Integer
+        Dim CallID As Integer
         Dim Cmd As String
 
         ' The blank entry gives ID 0, which removes the call from the chosen slot.
         Cmd = DirectCast(LstCalls.SelectedItem, LstItem).LstItemText
         If Trim(Cmd) = "" Then
-            MD = 0
+            CallID = 0
         Else
-            MD = DirectCast(LstCalls.SelectedItem, LstItem).LstItemID
+            CallID = DirectCast(LstCalls.SelectedItem, LstItem).LstItemID
         End If
 
         Select Case ModCall
             Case 1
                 LbCall1.Text = Trim(Cmd)
-                LbCall1.Tag = CStr(MD)
+                LbCall1.Tag = CStr(CallID)
             Case 2
                 LbCall2.Text = Trim(Cmd)
-                LbCall2.Tag = CStr(MD)
+                LbCall2.Tag = CStr(CallID)
             Case 3
                 LbCall3.Text = Trim(Cmd)
-                LbCall3.Tag = CStr(MD)
+                LbCall3.Tag = CStr(CallID)
             Case 4
                 LbCall4.Text = Trim(Cmd)
-                LbCall4.Tag = CStr(MD)
+                LbCall4.Tag = CStr(CallID)
 
         End Select
         ' Marks the module as edited, so switching module or mode asks to save it.
@@ -690,7 +683,7 @@ Partial Public Class Form1
         On Error Resume Next
 
         ' BtTest.Tag holds the selected module's ID, set when the module was loaded.
-        Dim Dummy As Boolean = SendMessageToCallarama(CInt(BtTest.Tag))
+        SendMessageToCallarama(CInt(BtTest.Tag))
     End Sub
 
     ''' <summary>
@@ -754,29 +747,29 @@ Partial Public Class Form1
 
     Private Sub LstActives_DoubleClick(sender As Object, e As EventArgs) Handles LstActives.DoubleClick
         On Error Resume Next
-        Dim MD As Integer
+        Dim CallID As Integer
         Dim Cmd As String
 
         Cmd = DirectCast(LstActives.SelectedItem, LstItem).LstItemText
         If Trim(Cmd) = "" Then
-            MD = 0
+            CallID = 0
         Else
-            MD = DirectCast(LstActives.SelectedItem, LstItem).LstItemID
+            CallID = DirectCast(LstActives.SelectedItem, LstItem).LstItemID
         End If
 
         Select Case ModCall
             Case 1
                 LbCall1.Text = Trim(Cmd)
-                LbCall1.Tag = CStr(MD)
+                LbCall1.Tag = CStr(CallID)
             Case 2
                 LbCall2.Text = Trim(Cmd)
-                LbCall2.Tag = CStr(MD)
+                LbCall2.Tag = CStr(CallID)
             Case 3
                 LbCall3.Text = Trim(Cmd)
-                LbCall3.Tag = CStr(MD)
+                LbCall3.Tag = CStr(CallID)
             Case 4
                 LbCall4.Text = Trim(Cmd)
-                LbCall4.Tag = CStr(MD)
+                LbCall4.Tag = CStr(CallID)
 
         End Select
         ModChanged = True

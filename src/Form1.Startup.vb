@@ -14,8 +14,7 @@ Partial Public Class Form1
         Dim g As Graphics = Me.CreateGraphics
         ' DpiF scales every 96-dpi design size below. At 144 dpi it is 1.5, so the 316 wide window
         ' becomes 474 pixels.
-        Dim D As Single = g.DpiX / 96
-        DpiF = D
+        DpiF = g.DpiX / 96
         g.Dispose()
 
         ' set the window size
@@ -87,7 +86,7 @@ Partial Public Class Form1
             ToolTip.SetToolTip(LbSend, "UNABLE TO SEND TO CALLARAMA")
         End If
         ' let callarama know we are starting
-        Dim r As Boolean = SendMessageToCallarama(998)
+        SendMessageToCallarama(998)
 
         ' show opening message
         MsgTxt = ""

@@ -26,7 +26,7 @@ Module Globals
 
     Public ndxMessageId, hwndCallWindow As IntPtr
     ' The last message text CheckMessage handled.
-    Public c As String
+    Public LastMessage As String
 
     Private Declare Function ReleaseCapture Lib "user32" () As Boolean
     Private Declare Function SendMessage _

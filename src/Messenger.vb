@@ -97,7 +97,7 @@ Public Class Messenger
                 Me.BtYes.Focus()
             Case 4
                 Me.MsgTop = Me.Top
-                Me.Top = CInt(Form1.Top - CSng(148 * DpiF))
+                Me.Top = CInt(Form1.Top - 148 * DpiF)
                 Me.BtDockOK.Focus()
         End Select
         ' Combi 2, 3 and 4 are one-shot: focus once, then stop.

@@ -6,18 +6,15 @@ Module Voice
 
     ' InitVoice creates the engine, so a failure to make one reaches its error trap.
     Private recognizer As SpeechRecognitionEngine
-    Private commandsgrammar As New GrammarBuilder
-    Private callgrammar As New GrammarBuilder
     Private Synthesizer As New SpeechSynthesizer
     Public Silent As Boolean
     ''' <summary>
     ''' Starts paused: commands are ignored until the listen command or SetPause(False).
     ''' </summary>
     Public Pause As Boolean = True
-    Dim MsgTxt As String
     Public EditMode As Boolean = False
 
-    Private Sub recognizer_SpeechDetected(ByVal sender As Object, ByVal e3 As System.Speech.Recognition.SpeechDetectedEventArgs)
+    Private Sub recognizer_SpeechDetected(ByVal sender As Object, ByVal e As System.Speech.Recognition.SpeechDetectedEventArgs)
         ' The engine keeps running while paused, so detected speech is reported as not listening.
         If Pause Then
             Form1.LbCommand.Text = "Not Listening"
@@ -26,7 +23,7 @@ Module Voice
         End If
     End Sub
 
-    Private Sub recognizer_SpeechRecognitionRejected(ByVal sender As Object, ByVal e4 As System.Speech.Recognition.SpeechRecognitionRejectedEventArgs)
+    Private Sub recognizer_SpeechRecognitionRejected(ByVal sender As Object, ByVal e As System.Speech.Recognition.SpeechRecognitionRejectedEventArgs)
         ' Errors from the tones or the label are skipped, so no exception leaves this handler.
         On Error Resume Next
         If Pause = False Then
@@ -137,8 +134,7 @@ Module Voice
 
     End Sub
 
-    Private Sub recognizer_SpeechRecognized(ByVal sender As Object, ByVal e5 As System.Speech.Recognition.SpeechRecognizedEventArgs)
-        Dim SndValue As Boolean = True
+    Private Sub recognizer_SpeechRecognized(ByVal sender As Object, ByVal e As System.Speech.Recognition.SpeechRecognizedEventArgs)
         Dim Listen As Integer
 
         On Error Resume Next
@@ -151,25 +147,25 @@ Module Voice
             Play(5000, 50)
 
             If EditMode Then
-                Form1.LbCommand.Text = e5.Result.Text.ToUpper
+                Form1.LbCommand.Text = e.Result.Text.ToUpper
             Else
                 Form1.LbCommand.Text = ""
             End If
 
             ' Order matters: each call appends its command name to LbCommand, so the label follows
             ' the spoken order of actions and commands.
-            GetSemanticValue("act1", e5)
-            GetSemanticValue("ca1", e5)
-            GetSemanticValue("act2", e5)
-            GetSemanticValue("ca2", e5)
-            GetSemanticValue("act3", e5)
-            GetSemanticValue("ca3", e5)
-            GetSemanticValue("co", e5)
-            GetSemanticValue("af1", e5)
-        ElseIf Pause = SndValue Then
+            GetSemanticValue("act1", e)
+            GetSemanticValue("ca1", e)
+            GetSemanticValue("act2", e)
+            GetSemanticValue("ca2", e)
+            GetSemanticValue("act3", e)
+            GetSemanticValue("ca3", e)
+            GetSemanticValue("co", e)
+            GetSemanticValue("af1", e)
+        ElseIf Pause = True Then
             'see if listen
             ' A phrase without ca1 throws here and leaves Listen at 0, outside the If.
-            Listen = CInt(Val(e5.Result.Semantics("ca1").Value.ToString))
+            Listen = CInt(Val(e.Result.Semantics("ca1").Value.ToString))
             If Listen = 1402 Then
                 If ListenBlock = False Then
                     My.Computer.Audio.Stop()
@@ -182,17 +178,14 @@ Module Voice
         End If
     End Sub
 
-    Private Sub GetSemanticValue(ByVal semtag As String, ByVal e5 As System.Speech.Recognition.SpeechRecognizedEventArgs)
-        Dim SndValue As Boolean = True
-
+    Private Sub GetSemanticValue(ByVal semtag As String, ByVal e As System.Speech.Recognition.SpeechRecognizedEventArgs)
         Dim comval As Integer
         Dim cmdtext As String
         Dim i As Integer
-        Dim k As Boolean
 
         On Error Resume Next
-        comval = CInt(Val(e5.Result.Semantics(semtag).Value.ToString))
-        cmdtext = e5.Result.Text.ToUpper
+        comval = CInt(Val(e.Result.Semantics(semtag).Value.ToString))
+        cmdtext = e.Result.Text.ToUpper
 
         ' A missing semantic key leaves comval at 0 because the error is skipped, so absent tags
         ' reach only the af1 check.
@@ -201,12 +194,12 @@ Module Voice
                 ' Window codes go to the Messenger window first when it is shown, then to Form1 in
                 ' edit mode, otherwise to the calling application.
                 Case 1320 To 1323
-                    If Messenger.Visible = SndValue Then
+                    If Messenger.Visible = True Then
                         Messenger.WindowCommand(comval)
-                    ElseIf EditMode = SndValue Then
+                    ElseIf EditMode = True Then
                         Form1.WindowCommand(comval, "")
                     Else
-                        k = Form1.SendMessageToCallarama(comval)
+                        Form1.SendMessageToCallarama(comval)
                     End If
             End Select
 
@@ -225,12 +218,12 @@ Module Voice
                     Case 1320 To 1323
                         ' Already handled by the first Select.
                     Case Is < 1400, Is > 1500
-                        k = Form1.SendMessageToCallarama(comval)
+                        Form1.SendMessageToCallarama(comval)
                     Case 1401 To 1406, 1452 To 1453
                         Form1.WindowCommand(comval, "")
                 End Select
 
-            ElseIf EditMode = SndValue Then
+            ElseIf EditMode = True Then
                 Select Case comval
                     ' In edit mode, codes 1400 to 1499 drive Form1, but not while the Messenger
                     ' window is shown.
@@ -244,7 +237,7 @@ Module Voice
                     Case Else
 
                         If Form1.OptCall.Checked Then
-                            k = Form1.SendMessageToCallarama(comval)
+                            Form1.SendMessageToCallarama(comval)
                         ElseIf comval < 1400 And Form1.PnlSpecial.Visible = False Then
 
                             ' Selects the list entry whose trimmed text equals the whole
@@ -266,9 +259,9 @@ Module Voice
         ' Pattern items carry the value 0, so free text is picked up through af1 and passed on
         ' with code 0 in its original case.
         If comval = 0 And semtag = "af1" And EditMode Then
-            cmdtext = e5.Result.Text
+            cmdtext = e.Result.Text
 
-            If cmdtext <> "" And Form1.PnlSpecial.Visible = SndValue Then
+            If cmdtext <> "" And Form1.PnlSpecial.Visible = True Then
                 Form1.WindowCommand(comval, cmdtext)
             End If
         End If
@@ -285,7 +278,7 @@ Module Voice
         Dim ErrOn As Integer = 1
         ' The default recognizer; its culture, not the UI culture, sets the language.
         recognizer = New SpeechRecognitionEngine
-        MsgTxt = recognizer.RecognizerInfo.Culture.Name.ToString
+        MsgTxt = recognizer.RecognizerInfo.Culture.Name
         Form1.LbLng.Text = MsgTxt
 
         ' Any culture name starting or ending in "de", e.g. "de-AT", selects language 2;
@@ -342,25 +335,17 @@ ErrTrap:
         recognizer.UnloadAllGrammars()
 
         Dim cmdopt As New SrgsGrammar.SrgsOneOf
-        Dim ruleoptions As New SrgsGrammar.SrgsRule("callfullrule")
         Dim activeopt As New SrgsGrammar.SrgsOneOf
-        Dim activerule As New SrgsGrammar.SrgsRule("activesfullrule")
-        Dim rulegroup As SrgsGrammar.SrgsDocument = New SrgsGrammar.SrgsDocument(activerule)
-        Dim rulegroupref As SrgsGrammar.SrgsRuleRef
+        Dim activeruleref As SrgsGrammar.SrgsRuleRef
         Dim activegroup As SrgsGrammar.SrgsRule
-        Dim PATTERN As New SrgsGrammar.SrgsOneOf
-        Dim grpmsrule As New SrgsGrammar.SrgsRule("wcbfullrule")
-        Dim grpmsdoc As New SrgsGrammar.SrgsDocument(grpmsrule)
-        Dim pstrings As New SrgsGrammar.SrgsOneOf
-        Dim pspecial As New SrgsGrammar.SrgsRule("wcfullrule")
-        Dim grpmcdoc As New SrgsGrammar.SrgsDocument(pspecial)
-        Dim bookmarkrule As New SrgsGrammar.SrgsRule("fullcallrule")
-        Dim bookmarkrule1 As New SrgsGrammar.SrgsRule("fullcallrule1")
-        Dim bookmarkrule2 As New SrgsGrammar.SrgsRule("fullcallrule2")
-        Dim numrulegroup As SrgsGrammar.SrgsDocument = New SrgsGrammar.SrgsDocument(bookmarkrule)
-        Dim numrulegroup1 As SrgsGrammar.SrgsDocument = New SrgsGrammar.SrgsDocument(bookmarkrule1)
-        Dim numrulegroup2 As SrgsGrammar.SrgsDocument = New SrgsGrammar.SrgsDocument(bookmarkrule2)
-        Dim cm, cm1, numitem As SrgsGrammar.SrgsItem
+        Dim patteropt As New SrgsGrammar.SrgsOneOf
+        Dim fullcallrule As New SrgsGrammar.SrgsRule("fullcallrule")
+        Dim fullcallrule1 As New SrgsGrammar.SrgsRule("fullcallrule1")
+        Dim fullcallrule2 As New SrgsGrammar.SrgsRule("fullcallrule2")
+        Dim fullcalldoc As SrgsGrammar.SrgsDocument = New SrgsGrammar.SrgsDocument(fullcallrule)
+        Dim fullcalldoc1 As SrgsGrammar.SrgsDocument = New SrgsGrammar.SrgsDocument(fullcallrule1)
+        Dim fullcalldoc2 As SrgsGrammar.SrgsDocument = New SrgsGrammar.SrgsDocument(fullcallrule2)
+        Dim cm, cm1, patteritem As SrgsGrammar.SrgsItem
         Dim i As Integer
         Dim ItemText As String
         Dim ItemId As Integer
@@ -413,115 +398,115 @@ ErrTrap:
 
         For i = 0 To Form1.LstPatter.Items.Count - 1
             ItemText = CType(Form1.LstPatter.Items(i), LstItem).LstItemText
-            numitem = New SrgsGrammar.SrgsItem(0, 1, ItemText)
+            patteritem = New SrgsGrammar.SrgsItem(0, 1, ItemText)
             ' Pattern phrases return 0, which GetSemanticValue treats as free text under af1.
-            numitem.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out = 0"))
-            PATTERN.Add(numitem)
+            patteritem.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out = 0"))
+            patteropt.Add(patteritem)
         Next
 
-        Dim numrule As New SrgsGrammar.SrgsRule("groupcalls")
-        numrule.Add(cmdopt)
-        Dim numitemref As SrgsGrammar.SrgsRuleRef = New SrgsGrammar.SrgsRuleRef(numrule)
+        Dim callrule As New SrgsGrammar.SrgsRule("groupcalls")
+        callrule.Add(cmdopt)
+        Dim callruleref As SrgsGrammar.SrgsRuleRef = New SrgsGrammar.SrgsRuleRef(callrule)
 
         activegroup = New SrgsGrammar.SrgsRule("groupactives")
         activegroup.Add(activeopt)
-        rulegroupref = New SrgsGrammar.SrgsRuleRef(activegroup)
+        activeruleref = New SrgsGrammar.SrgsRuleRef(activegroup)
 
-        Dim numrulegroupafter As New SrgsGrammar.SrgsRule("groupafter")
-        numrulegroupafter.Add(PATTERN)
-        Dim numrulemafterref As SrgsGrammar.SrgsRuleRef = New SrgsGrammar.SrgsRuleRef(numrulegroupafter)
+        Dim patterrule As New SrgsGrammar.SrgsRule("groupafter")
+        patterrule.Add(patteropt)
+        Dim patterruleref As SrgsGrammar.SrgsRuleRef = New SrgsGrammar.SrgsRuleRef(patterrule)
 
         ' The first grammar takes one action and one command, the second two pairs and the third
         ' three pairs, each part only when its group has entries. The tag names act1 to ca3 and
         ' af1 must match the keys read in recognizer_SpeechRecognized.
         If activeopt.Items.Count > 0 Then
-            bookmarkrule.Add(rulegroupref)
-            bookmarkrule.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.act1=rules.groupactives"))
+            fullcallrule.Add(activeruleref)
+            fullcallrule.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.act1=rules.groupactives"))
         End If
 
         If cmdopt.Items.Count > 0 Then
-            bookmarkrule.Add(numitemref)
-            bookmarkrule.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.ca1=rules.groupcalls"))
+            fullcallrule.Add(callruleref)
+            fullcallrule.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.ca1=rules.groupcalls"))
         End If
 
-        If PATTERN.Items.Count > 0 Then
-            bookmarkrule.Add(numrulemafterref)
-            bookmarkrule.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.af1=rules.groupafter"))
-        End If
-
-        If activeopt.Items.Count > 0 Then
-            bookmarkrule1.Add(rulegroupref)
-            bookmarkrule1.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.act1=rules.groupactives"))
-        End If
-        If cmdopt.Items.Count > 0 Then
-            bookmarkrule1.Add(numitemref)
-            bookmarkrule1.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.ca1=rules.groupcalls"))
-        End If
-        If activeopt.Items.Count > 0 Then
-            bookmarkrule1.Add(rulegroupref)
-            bookmarkrule1.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.act2=rules.groupactives"))
-        End If
-        If cmdopt.Items.Count > 0 Then
-            bookmarkrule1.Add(numitemref)
-            bookmarkrule1.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.ca2=rules.groupcalls"))
-        End If
-        If PATTERN.Items.Count > 0 Then
-            bookmarkrule1.Add(numrulemafterref)
-            bookmarkrule1.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.af1=rules.groupafter"))
+        If patteropt.Items.Count > 0 Then
+            fullcallrule.Add(patterruleref)
+            fullcallrule.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.af1=rules.groupafter"))
         End If
 
         If activeopt.Items.Count > 0 Then
-            bookmarkrule2.Add(rulegroupref)
-            bookmarkrule2.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.act1=rules.groupactives"))
+            fullcallrule1.Add(activeruleref)
+            fullcallrule1.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.act1=rules.groupactives"))
         End If
         If cmdopt.Items.Count > 0 Then
-            bookmarkrule2.Add(numitemref)
-            bookmarkrule2.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.ca1=rules.groupcalls"))
+            fullcallrule1.Add(callruleref)
+            fullcallrule1.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.ca1=rules.groupcalls"))
         End If
         If activeopt.Items.Count > 0 Then
-            bookmarkrule2.Add(rulegroupref)
-            bookmarkrule2.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.act2=rules.groupactives"))
+            fullcallrule1.Add(activeruleref)
+            fullcallrule1.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.act2=rules.groupactives"))
         End If
         If cmdopt.Items.Count > 0 Then
-            bookmarkrule2.Add(numitemref)
-            bookmarkrule2.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.ca2=rules.groupcalls"))
+            fullcallrule1.Add(callruleref)
+            fullcallrule1.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.ca2=rules.groupcalls"))
+        End If
+        If patteropt.Items.Count > 0 Then
+            fullcallrule1.Add(patterruleref)
+            fullcallrule1.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.af1=rules.groupafter"))
+        End If
+
+        If activeopt.Items.Count > 0 Then
+            fullcallrule2.Add(activeruleref)
+            fullcallrule2.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.act1=rules.groupactives"))
+        End If
+        If cmdopt.Items.Count > 0 Then
+            fullcallrule2.Add(callruleref)
+            fullcallrule2.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.ca1=rules.groupcalls"))
         End If
         If activeopt.Items.Count > 0 Then
-            bookmarkrule2.Add(rulegroupref)
-            bookmarkrule2.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.act3=rules.groupactives"))
+            fullcallrule2.Add(activeruleref)
+            fullcallrule2.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.act2=rules.groupactives"))
         End If
         If cmdopt.Items.Count > 0 Then
-            bookmarkrule2.Add(numitemref)
-            bookmarkrule2.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.ca3=rules.groupcalls"))
+            fullcallrule2.Add(callruleref)
+            fullcallrule2.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.ca2=rules.groupcalls"))
         End If
-        If PATTERN.Items.Count > 0 Then
-            bookmarkrule2.Add(numrulemafterref)
-            bookmarkrule2.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.af1=rules.groupafter"))
+        If activeopt.Items.Count > 0 Then
+            fullcallrule2.Add(activeruleref)
+            fullcallrule2.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.act3=rules.groupactives"))
+        End If
+        If cmdopt.Items.Count > 0 Then
+            fullcallrule2.Add(callruleref)
+            fullcallrule2.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.ca3=rules.groupcalls"))
+        End If
+        If patteropt.Items.Count > 0 Then
+            fullcallrule2.Add(patterruleref)
+            fullcallrule2.Add(New SrgsGrammar.SrgsSemanticInterpretationTag("out.af1=rules.groupafter"))
         End If
 
         ' Each document lists the rules its references point to, added under the same conditions
         ' as the references. With no entries at all, no grammar is loaded and nothing is
         ' announced.
-        If activeopt.Items.Count > 0 Or cmdopt.Items.Count > 0 Or PATTERN.Items.Count > 0 Then
+        If activeopt.Items.Count > 0 Or cmdopt.Items.Count > 0 Or patteropt.Items.Count > 0 Then
 
-            If activeopt.Items.Count > 0 Then numrulegroup.Rules.Add(activegroup)
-            If cmdopt.Items.Count > 0 Then numrulegroup.Rules.Add(numrule)
-            If PATTERN.Items.Count > 0 Then numrulegroup.Rules.Add(numrulegroupafter)
+            If activeopt.Items.Count > 0 Then fullcalldoc.Rules.Add(activegroup)
+            If cmdopt.Items.Count > 0 Then fullcalldoc.Rules.Add(callrule)
+            If patteropt.Items.Count > 0 Then fullcalldoc.Rules.Add(patterrule)
 
-            Dim numgrammar1 As Grammar = New Grammar(numrulegroup)
+            Dim grammar1 As Grammar = New Grammar(fullcalldoc)
 
-            If activeopt.Items.Count > 0 Then numrulegroup1.Rules.Add(activegroup)
-            If cmdopt.Items.Count > 0 Then numrulegroup1.Rules.Add(numrule)
-            If PATTERN.Items.Count > 0 Then numrulegroup1.Rules.Add(numrulegroupafter)
-            Dim numgrammar2 As Grammar = New Grammar(numrulegroup1)
+            If activeopt.Items.Count > 0 Then fullcalldoc1.Rules.Add(activegroup)
+            If cmdopt.Items.Count > 0 Then fullcalldoc1.Rules.Add(callrule)
+            If patteropt.Items.Count > 0 Then fullcalldoc1.Rules.Add(patterrule)
+            Dim grammar2 As Grammar = New Grammar(fullcalldoc1)
 
-            If activeopt.Items.Count > 0 Then numrulegroup2.Rules.Add(activegroup)
-            If cmdopt.Items.Count > 0 Then numrulegroup2.Rules.Add(numrule)
-            If PATTERN.Items.Count > 0 Then numrulegroup2.Rules.Add(numrulegroupafter)
-            Dim numgrammar3 As Grammar = New Grammar(numrulegroup2)
-            recognizer.LoadGrammar(numgrammar3)
-            recognizer.LoadGrammar(numgrammar2)
-            recognizer.LoadGrammar(numgrammar1)
+            If activeopt.Items.Count > 0 Then fullcalldoc2.Rules.Add(activegroup)
+            If cmdopt.Items.Count > 0 Then fullcalldoc2.Rules.Add(callrule)
+            If patteropt.Items.Count > 0 Then fullcalldoc2.Rules.Add(patterrule)
+            Dim grammar3 As Grammar = New Grammar(fullcalldoc2)
+            recognizer.LoadGrammar(grammar3)
+            recognizer.LoadGrammar(grammar2)
+            recognizer.LoadGrammar(grammar1)
 
             ' Silent suppresses only this announcement.
             If Silent = False Then Synthesizer.SpeakAsync("Vocabulary updated.")

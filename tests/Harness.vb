@@ -78,7 +78,7 @@ Public MustInherit Class Harness
         IsBlocked = True
         EditMode = False
         ListenBlock = False
-        c = Nothing
+        LastMessage = Nothing
         Shown.Clear()
         If retry Then
             Answer(New Action(Sub() Click(Messenger.Label2)))

@@ -66,9 +66,6 @@ Namespace System.Speech.Recognition
         End Sub
     End Class
 
-    Public Class GrammarBuilder
-    End Class
-
     Public Class Grammar
         Friend ReadOnly Document As SrgsDocument
 
