@@ -565,25 +565,25 @@ Partial Public Class Form1
 
     Private Sub CheckChanges()
         Dim CmdName1, CmdName2 As String
-        Dim AliasTxt(5) As String
+        Dim Aliases(5) As String
 
-        AliasTxt(0) = CommandNames(1)
-        AliasTxt(1) = CommandNames(2)
-        AliasTxt(2) = CommandNames(3)
-        AliasTxt(3) = CommandNames(4)
-        AliasTxt(4) = CommandNames(5)
-        AliasTxt(5) = CommandNames(6)
+        Aliases(0) = CommandNames(1)
+        Aliases(1) = CommandNames(2)
+        Aliases(2) = CommandNames(3)
+        Aliases(3) = CommandNames(4)
+        Aliases(4) = CommandNames(5)
+        Aliases(5) = CommandNames(6)
         ' Aliases are compared as one string joined with "|", ignoring case, together with the
         ' enabled flag.
-        CmdName2 = AliasTxt(0) + "|" + AliasTxt(1) + "|" + AliasTxt(2) + "|" + AliasTxt(3) + "|" + AliasTxt(4) + "|" + AliasTxt(5)
+        CmdName2 = Aliases(0) + "|" + Aliases(1) + "|" + Aliases(2) + "|" + Aliases(3) + "|" + Aliases(4) + "|" + Aliases(5)
 
-        AliasTxt(0) = Trim(Txt1.Text)
-        AliasTxt(1) = Trim(Txt2.Text)
-        AliasTxt(2) = Trim(Txt3.Text)
-        AliasTxt(3) = Trim(Txt4.Text)
-        AliasTxt(4) = Trim(Txt5.Text)
-        AliasTxt(5) = Trim(Txt6.Text)
-        CmdName1 = AliasTxt(0) + "|" + AliasTxt(1) + "|" + AliasTxt(2) + "|" + AliasTxt(3) + "|" + AliasTxt(4) + "|" + AliasTxt(5)
+        Aliases(0) = Trim(Txt1.Text)
+        Aliases(1) = Trim(Txt2.Text)
+        Aliases(2) = Trim(Txt3.Text)
+        Aliases(3) = Trim(Txt4.Text)
+        Aliases(4) = Trim(Txt5.Text)
+        Aliases(5) = Trim(Txt6.Text)
+        CmdName1 = Aliases(0) + "|" + Aliases(1) + "|" + Aliases(2) + "|" + Aliases(3) + "|" + Aliases(4) + "|" + Aliases(5)
 
         ' When all six aliases are empty, the call is forced to enabled. IsBlocked is set so that
         ' handlers checking it ignore the change.

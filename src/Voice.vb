@@ -337,7 +337,7 @@ ErrTrap:
         Dim cmdopt As New SrgsGrammar.SrgsOneOf
         Dim activeopt As New SrgsGrammar.SrgsOneOf
         Dim activeruleref As SrgsGrammar.SrgsRuleRef
-        Dim activegroup As SrgsGrammar.SrgsRule
+        Dim activerule As SrgsGrammar.SrgsRule
         Dim patteropt As New SrgsGrammar.SrgsOneOf
         Dim fullcallrule As New SrgsGrammar.SrgsRule("fullcallrule")
         Dim fullcallrule1 As New SrgsGrammar.SrgsRule("fullcallrule1")
@@ -408,9 +408,9 @@ ErrTrap:
         callrule.Add(cmdopt)
         Dim callruleref As SrgsGrammar.SrgsRuleRef = New SrgsGrammar.SrgsRuleRef(callrule)
 
-        activegroup = New SrgsGrammar.SrgsRule("groupactives")
-        activegroup.Add(activeopt)
-        activeruleref = New SrgsGrammar.SrgsRuleRef(activegroup)
+        activerule = New SrgsGrammar.SrgsRule("groupactives")
+        activerule.Add(activeopt)
+        activeruleref = New SrgsGrammar.SrgsRuleRef(activerule)
 
         Dim patterrule As New SrgsGrammar.SrgsRule("groupafter")
         patterrule.Add(patteropt)
@@ -489,18 +489,18 @@ ErrTrap:
         ' announced.
         If activeopt.Items.Count > 0 Or cmdopt.Items.Count > 0 Or patteropt.Items.Count > 0 Then
 
-            If activeopt.Items.Count > 0 Then fullcalldoc.Rules.Add(activegroup)
+            If activeopt.Items.Count > 0 Then fullcalldoc.Rules.Add(activerule)
             If cmdopt.Items.Count > 0 Then fullcalldoc.Rules.Add(callrule)
             If patteropt.Items.Count > 0 Then fullcalldoc.Rules.Add(patterrule)
 
             Dim grammar1 As Grammar = New Grammar(fullcalldoc)
 
-            If activeopt.Items.Count > 0 Then fullcalldoc1.Rules.Add(activegroup)
+            If activeopt.Items.Count > 0 Then fullcalldoc1.Rules.Add(activerule)
             If cmdopt.Items.Count > 0 Then fullcalldoc1.Rules.Add(callrule)
             If patteropt.Items.Count > 0 Then fullcalldoc1.Rules.Add(patterrule)
             Dim grammar2 As Grammar = New Grammar(fullcalldoc1)
 
-            If activeopt.Items.Count > 0 Then fullcalldoc2.Rules.Add(activegroup)
+            If activeopt.Items.Count > 0 Then fullcalldoc2.Rules.Add(activerule)
             If cmdopt.Items.Count > 0 Then fullcalldoc2.Rules.Add(callrule)
             If patteropt.Items.Count > 0 Then fullcalldoc2.Rules.Add(patterrule)
             Dim grammar3 As Grammar = New Grammar(fullcalldoc2)
